@@ -1,0 +1,39 @@
+Namespace Brireno.BrirenoSmsPlus
+
+#Region "Enumerazioni"
+
+    ''' <summary>
+    ''' Values are the two-digit codes that start a gateway reply, such as "01" for OK.
+    ''' InvioDatiServer also produces 10 and 13 locally.
+    ''' </summary>
+    Public Enum BrirenoError
+        VOLASMSPLUS_OK = 1
+
+        VOLASMSPLUS_ERROR_AUTHENTICATION = 99
+        VOLASMSPLUS_ERROR_CGI = 98
+        VOLASMSPLUS_ERROR_CREDIT = 97
+        VOLASMSPLUS_ERROR_GATEWAY = 96
+        VOLASMSPLUS_ERROR_SENTSMS = 95
+        VOLASMSPLUS_ERROR_VAPCODE = 94
+        VOLASMSPLUS_ERROR_AUTORESPONDER = 93
+
+        VOLASMSPLUS_ERROR_WRONG = 88
+        VOLASMSPLUS_ERROR_COMMAND = 89
+
+        VOLASMSPLUS_ERROR_SENDER_LIMIT_REACHED = 40
+        VOLASMSPLUS_ERROR_SENDER_AUTH = 41
+        VOLASMSPLUS_ERROR_SENDER_PINCODE = 42
+        VOLASMSPLUS_ERROR_SENDER_PINCODE2 = 43
+        VOLASMSPLUS_ERROR_SENDER_ALREADY_EXIST = 44
+        VOLASMSPLUS_ERROR_SENDER_LIST_KO = 45
+        VOLASMSPLUS_ERROR_SENDER_BLOCK = 46
+        VOLASMSPLUS_ERROR_SENDER_INVALID = 47
+
+
+        VOLASMSPLUS_ERROR_NETWORK = 10
+        VOLASMSPLUS_ERROR_GENERIC = 11
+        VOLASMSPLUS_ERROR_PROXY = 13
+    End Enum
+#End Region
+
+End Namespace

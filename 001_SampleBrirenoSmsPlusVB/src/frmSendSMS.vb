@@ -93,22 +93,22 @@ Public Class frmSendSMS
             'controllo lo stato del singolo msdn
 
             Select Case msdn.status
-                Case BrirenoMsdnStatus.MSDN_BADRECIPIENT
+                Case BrirenoMsdnStatus.MSDN_ERRPHONEGSM
                     _text = "Messaggio non inviato al numero: " & msdn.gsm & " perchè il destinatarrio non è corretto"
                     Exit Select
-                Case BrirenoMsdnStatus.MSDN_BADDATE
+                Case BrirenoMsdnStatus.MSDN_ERRDATETIME
                     _text = "Messaggio non inviato al numero: " & msdn.gsm & " perchè la data e ora erano nel formato non è corretto"
                     Exit Select
-                Case BrirenoMsdnStatus.MSDN_DISCARDED
+                Case BrirenoMsdnStatus.MSDN_ERRGATEWAY
                     _text = "Messaggio non inviato al numero: " & msdn.gsm & " perchè scartato dal Gateway"
                     Exit Select
-                Case BrirenoMsdnStatus.MSDN_BADSENDER
+                Case BrirenoMsdnStatus.MSDN_ERRSENDER
                     _text = "Messaggio non inviato al numero: " & msdn.gsm & " perchè il mittente è errato"
                     Exit Select
-                Case BrirenoMsdnStatus.MSDN_INCOMPLETE
+                Case BrirenoMsdnStatus.MSDN_ERRTEXT
                     _text = "Messaggio non inviato al numero: " & msdn.gsm & " perchè incompleto"
                     Exit Select
-                Case BrirenoMsdnStatus.MSDN_INQUEUE
+                Case BrirenoMsdnStatus.MSDN_SENT
                     Me.txtOrderid.Text = ""
                     ' Every ID gets a trailing comma, so IDs 12 and 34 show as "12,34,".
                     For i As Integer = 0 To message.orderid.Length - 1

@@ -118,9 +118,9 @@ Public Partial Class frmSender
 
                 End If
             Else
-                ' The returned type decides the outcome. GENERIC is reported as a failure, and
-                ' DA_AUTENTICARE means a PIN was sent by SMS. Values outside the three cases show
-                ' no message.
+                ' AddSenderGsm's result decides the outcome: -1 is reported as a failure, 0 means
+                ' a PIN was sent by SMS and 1 that the number was added. Values outside the three
+                ' cases show no message.
                 Dim TipoMittente As Integer = vSms.AddSenderGsm(txtAggiungi.Text)
 
                 ' The list is refreshed before the message, so a sender still awaiting its PIN
@@ -128,12 +128,12 @@ Public Partial Class frmSender
                 AggiornaListaMittenti()
 
                 Select Case TipoMittente
-                    Case BrirenoTypeSender.GENERIC
+                    Case -1
                         MessageBox.Show("Errore durante l'inserimento del mittente alla lista.", "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Case BrirenoTypeSender.DA_AUTENTICARE
+                    Case 0
                         txtAggiungi.Text = ""
                         MessageBox.Show("Al numero mittente è stato inviato un SMS con un codice PINCODE utile per autenticare l'inserimento dello stesso all'interno della lista.", "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Case BrirenoTypeSender.DIFFUSIONE
+                    Case 1
                         MessageBox.Show("Mittente aggiunto correttamente.", "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End Select
             End If

@@ -2,7 +2,7 @@ using System;
  using System.Windows.Forms;
  using System.Diagnostics;
  
- using Brireno.BrirenoSmsPlus;
+ using Sample_BrirenoSmsPlus_VB.Brireno.BrirenoSmsPlus;
  
  namespace Sample_BrirenoSmsPlus
  {

@@ -3,7 +3,7 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using System.Diagnostics;
-using Brireno.BrirenoSmsPlus;
+using Sample_BrirenoSmsPlus_VB;
 namespace Sample_BrirenoSmsPlus
 {
 	/// <summary>

@@ -37,7 +37,7 @@ Friend Class BrirenoCheckGsm
     ' Il numero può essere: MSDN / +39MSDN / 0039MSDN / 39MSDN
     '
     '*******************************************************************************
-    Friend Shared Function CheckGSMNumber(ByVal Cellulare As String, ByVal Formato As FormatGsm) As String
+    Friend Shared Function CheckGSMNumber(ByVal Cellulare As String, ByVal Formato As FormatGsm, Optional ByVal DefaultCountry As String = BrirenoCheckGsm.DefaultCountry) As String
         Dim Element As String
         Dim CleanNumber As String = ""
         Dim intLenght As Integer

@@ -313,7 +313,7 @@ Namespace Brireno.BrirenoSmsPlus
                 For g As Integer = 0 To Gsm.Length - 1
                     Dim msdn As New BrirenoMsdn
                     msdn.gsm = Gsm(g)
-                    msdn.gsm = BrirenoCheckGsm.CheckGSMNumber(msdn.gsm, BrirenoCheckGsm.FormatGsm.PLUS_COUNTRY_MSDN)
+                    msdn.gsm = BrirenoCheckGsm.CheckGSMNumber(msdn.gsm, BrirenoCheckGsm.FormatGsm.PLUS_COUNTRY_MSDN, _DefaultCountry)
                     If msdn.gsm.Length = 0 Then
                         msdn.status = BrirenoMsdnStatus.MSDN_ERRPHONEGSM
                     Else
@@ -458,6 +458,7 @@ Namespace Brireno.BrirenoSmsPlus
 
             Dim vol As BrirenoMsdn
             For Each vol In objMessage.listaDestinatari
+                If vol.status <> BrirenoMsdnStatus.MSDN_INLIST Then Continue For
                 If PhoneGsmKO.IndexOf(vol.gsm) = -1 Then
                     vol.status = BrirenoMsdnStatus.MSDN_SENT
                 Else
@@ -510,7 +511,7 @@ Namespace Brireno.BrirenoSmsPlus
 
                 Dim s_ordId As String = OrderId
                 msdn.gsm = Gsm
-                msdn.gsm = BrirenoCheckGsm.CheckGSMNumber(msdn.gsm, BrirenoCheckGsm.FormatGsm.PLUS_COUNTRY_MSDN)
+                msdn.gsm = BrirenoCheckGsm.CheckGSMNumber(msdn.gsm, BrirenoCheckGsm.FormatGsm.PLUS_COUNTRY_MSDN, _DefaultCountry)
                 msdn.status = BrirenoMsdnStatus.MSDN_INLIST
 
                 If _MessageListToNotify.Count >= MAX_DIM_ARRAY Then
@@ -872,7 +873,7 @@ Namespace Brireno.BrirenoSmsPlus
                 If (Sender.Length < 1) Then Return False
 
                 sender_tmp = Sender
-                sender_tmp = BrirenoCheckGsm.CheckGSMNumber(sender_tmp, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN)
+                sender_tmp = BrirenoCheckGsm.CheckGSMNumber(sender_tmp, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN, _DefaultCountry)
 
                 If sender_tmp.Length = 0 Then sender_tmp = Sender
 
@@ -905,7 +906,7 @@ Namespace Brireno.BrirenoSmsPlus
                 If (Sender.Length < 1) Then Return -1
 
                 s_sender = Sender
-                s_sender = BrirenoCheckGsm.CheckGSMNumber(s_sender, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN)
+                s_sender = BrirenoCheckGsm.CheckGSMNumber(s_sender, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN, _DefaultCountry)
 
                 If s_sender.Length = 0 Then Return -1
 
@@ -939,7 +940,7 @@ Namespace Brireno.BrirenoSmsPlus
             Dim sGSM As String
             Try
                 s_sender = Sender
-                s_sender = BrirenoCheckGsm.CheckGSMNumber(s_sender, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN)
+                s_sender = BrirenoCheckGsm.CheckGSMNumber(s_sender, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN, _DefaultCountry)
 
                 If s_sender.Length = 0 Then Return False
 
@@ -972,7 +973,7 @@ Namespace Brireno.BrirenoSmsPlus
             Dim sGSM As String
             Try
                 s_sender = Sender
-                s_sender = BrirenoCheckGsm.CheckGSMNumber(s_sender, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN)
+                s_sender = BrirenoCheckGsm.CheckGSMNumber(s_sender, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN, _DefaultCountry)
 
                 If s_sender.Length = 0 Then s_sender = Sender
 

@@ -11,7 +11,7 @@ https on port 443 under the gateway's host names.
 """
 import datetime, hashlib, http.server, json, os, random, ssl, sys, threading, urllib.parse
 
-PREFIX, SUFFIX = "<sms-gw-reply>\r\n", "\r\n</sms-gw-reply>\r\n\r\n"   # 16 and 20 characters
+PREFIX, SUFFIX = "<sms-gw-reply>\r\n", "\n</sms-gw-reply>\r\n\r\n"   # 16 and 20 characters
 PATHS = ("/cgi/volasms_gw_plus2.php", "/cgi/sms_gw_plus2.php")
 OK, NETWORK, CGI, CREDIT, AUTORESPONDER, AUTH, WRONG = "01", "10", "98", "97", "93", "99", "88"
 LIMIT, NEEDS_PIN, PIN, EXISTS, BAD_SENDER, NOT_ALLOWED = "40", "41", "42", "45", "46", "47"

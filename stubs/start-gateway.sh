@@ -21,9 +21,8 @@ if ! cmp -s "$here/gateway.crt" /usr/local/share/ca-certificates/sms-gateway-sta
   update-ca-certificates >/dev/null 2>&1
 fi
 
-[ -f "$here/gateway.pid" ] && kill "$(cat "$here/gateway.pid")" 2>/dev/null && sleep 1
+pkill -f "/stubs/gateway.py" && sleep 1
 nohup python3 "$here/gateway.py" > "$here/gateway.log" 2>&1 &
-echo $! > "$here/gateway.pid"
 for _ in $(seq 50); do
   grep -q listening "$here/gateway.log" && exit 0
   sleep 0.2

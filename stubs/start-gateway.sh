@@ -19,6 +19,7 @@ fi
 if ! cmp -s "$here/gateway.crt" /usr/local/share/ca-certificates/sms-gateway-stand-in.crt; then
   cp "$here/gateway.crt" /usr/local/share/ca-certificates/sms-gateway-stand-in.crt
   update-ca-certificates >/dev/null 2>&1
+  cert-sync --quiet /etc/ssl/certs/ca-certificates.crt   # Mono's store; the hook misses a renewed file
 fi
 
 pkill -f "/stubs/gateway.py" && sleep 1

@@ -46,8 +46,8 @@ Public Class JobTests
     Sub ReadAndSetAnAutoResponder()
         Dim sms = Client()
         Assert.Equal("Grazie, la richiamiamo al più presto.", sms.GetAutoResponder("INFO"))
-        Assert.True(sms.SetAutoResponder("PROMO", "Sconto del 10% fino a domenica"))
-        Assert.Equal("Sconto del 10% fino a domenica", sms.GetAutoResponder("PROMO"))
+        Assert.True(sms.SetAutoResponder("PROMO", "Sconto del 10%: è di 5 € fino a domenica"))
+        Assert.Equal("Sconto del 10%: è di 5 € fino a domenica", sms.GetAutoResponder("PROMO"))
         Assert.True(sms.SetAutoResponder("PROMO", ""))
         Assert.Equal("", sms.GetAutoResponder("PROMO"))
     End Sub

@@ -40,9 +40,9 @@ def field(form, name):
     return text(raw(form, name))
 
 
-def number_sender(text):
+def number_sender(number):
     """A number sender as 00 + country + number; a national number is Italian."""
-    return text if text.startswith("00") else "0039" + text
+    return number if number.startswith("00") else "0039" + number
 
 
 class Gateway:
@@ -95,23 +95,23 @@ class Gateway:
             parts = block.split("\t")
             if len(parts) != 5:
                 raise GatewayError(WRONG)
-            cid, sender, numbers, body, date = [text(part) for part in parts]
+            cid, sender, numbers, _, date = [text(part) for part in parts]
             numbers = [n for n in numbers.split(",") if n]
             usable = user["senders"].get(sender) in ("P", "A", "V")
             refused = [n for n in numbers if not usable or not self.deliverable(user, n)]
-            messages.append((cid, sender, [n for n in numbers if n not in refused], refused, body, date))
-        cost = 0 if test else sum(len(m[2]) for m in messages)
+            messages.append((cid, [n for n in numbers if n not in refused], refused, date))
+        cost = 0 if test else sum(len(m[1]) for m in messages)
         if cost > user["sms_credit"]:
             raise GatewayError(CREDIT)
         user["sms_credit"] -= cost
         replies = []
-        for cid, sender, numbers, refused, body, date in messages:
+        for cid, numbers, refused, date in messages:
             order_id = "0"
             if numbers:
                 order_id = str(self.next_order)
                 self.next_order += 1
-                self.orders[order_id] = {"user": user["name"], "numbers": numbers, "sender": sender,
-                                         "text": body, "date": date, "test": test, "confirmed": False}
+                self.orders[order_id] = {"user": user["name"], "numbers": numbers, "date": date,
+                                         "test": test, "confirmed": False}
             replies.append(";".join([cid, order_id, ",".join(refused)]))
         return "\t".join(replies)
 

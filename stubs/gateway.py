@@ -149,7 +149,7 @@ class Gateway:
         stamp = when.strftime("%Y/%m/%d,%H:%M") + "," + number
         if order["test"] or not order["confirmed"]:
             return stamp + ",1"
-        if order["date"] > when.strftime("%Y-%m-%d\t%H:%M"):
+        if order["date"] > datetime.datetime.now().strftime("%Y-%m-%d\t%H:%M"):
             return stamp + ",2"
         if number in self.unreachable:
             return stamp + ",4," + self.unreachable[number]

@@ -9,7 +9,7 @@ added, authenticated with a PIN (written to this server's log instead of an SMS)
 Errors carry the codes of BrirenoError. Run it through start-gateway.sh, which serves it over
 https on port 443 under the gateway's host names.
 """
-import datetime, hashlib, http.server, json, os, random, ssl, sys, threading, urllib.parse
+import datetime, hashlib, http.server, json, os, random, re, ssl, sys, threading, urllib.parse
 
 PREFIX, SUFFIX = "<sms-gw-reply>\r\n", "\n</sms-gw-reply>\r\n\r\n"   # 16 and 20 characters
 PATHS = ("/cgi/volasms_gw_plus2.php", "/cgi/sms_gw_plus2.php")
@@ -32,7 +32,9 @@ def raw(form, name):
 
 
 def text(escaped):
-    """A value as the client escapes it: one %XX per Windows-1252 byte."""
+    """A value as the client escapes it: one %XX per Windows-1252 byte, in upper-case hex digits."""
+    if re.search("%[0-9A-F]?[a-f]", escaped):
+        raise GatewayError(CGI)
     return urllib.parse.unquote(escaped, "cp1252", "replace")
 
 

@@ -148,6 +148,7 @@ Partial Class frmCredit
         '
         Me.txtPassword.Location = New System.Drawing.Point(93, 152)
         Me.txtPassword.Name = "txtPassword"
+        Me.txtPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtPassword.Size = New System.Drawing.Size(284, 20)
         Me.txtPassword.TabIndex = 59
         '

@@ -27,6 +27,7 @@ Public Class frmCredit
             myProcess.StartInfo.FileName = Path
             myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Maximized
             myProcess.Start()
+            myProcess.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)

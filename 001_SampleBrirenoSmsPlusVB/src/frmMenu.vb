@@ -33,6 +33,7 @@ Public Class FrmMenu
             myProcess.StartInfo.FileName = sFile
             myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Maximized
             myProcess.Start()
+            myProcess.Dispose()
 
         Catch ex As Exception
             ' A missing file or a missing PDF viewer ends up here as a message box.

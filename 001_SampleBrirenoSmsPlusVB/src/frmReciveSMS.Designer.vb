@@ -205,6 +205,7 @@ Partial Class frmReciveSMS
         '
         Me.txtPassword.Location = New System.Drawing.Point(380, 117)
         Me.txtPassword.Name = "txtPassword"
+        Me.txtPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtPassword.Size = New System.Drawing.Size(136, 20)
         Me.txtPassword.TabIndex = 103
         '

@@ -22,6 +22,7 @@ Public Class frmReciveSMS
             p.StartInfo.FileName = fileName
             p.StartInfo.WindowStyle = ProcessWindowStyle.Maximized
             p.Start()
+            p.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try

@@ -213,6 +213,7 @@ Partial Class frmSendSMS
         '
         Me.txtPassword.Location = New System.Drawing.Point(344, 124)
         Me.txtPassword.Name = "txtPassword"
+        Me.txtPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtPassword.Size = New System.Drawing.Size(136, 20)
         Me.txtPassword.TabIndex = 80
         '

@@ -27,6 +27,7 @@ Public Class frmSendSMS
             ' The PDF opens through its file association. A missing file or viewer throws, and the
             ' Catch below reports it.
             myProcess.Start()
+            myProcess.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try

@@ -152,6 +152,7 @@ Partial Class frmSender
         '
         Me.txtPassword.Location = New System.Drawing.Point(343, 125)
         Me.txtPassword.Name = "txtPassword"
+        Me.txtPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtPassword.Size = New System.Drawing.Size(136, 20)
         Me.txtPassword.TabIndex = 152
         '

@@ -31,6 +31,7 @@ Public Partial Class frmSender
             prc.StartInfo.FileName = path
             prc.StartInfo.WindowStyle = ProcessWindowStyle.Maximized
             prc.Start()
+            prc.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
@@ -212,6 +213,7 @@ Public Partial Class frmSender
             ' Cleared first so that repeated refreshes do not duplicate entries.
             cmbMittente.Items.Clear()
             txtAutenticare.Text = ""
+            txtPredefinito.Text = ""
 
             enumeratore = vSms.ListSender.GetEnumerator()
             ' The loop is bounded by Count, so the result of MoveNext is not checked.

@@ -210,6 +210,7 @@ Partial Class frmStatusSMS
         '
         Me.txtPassword.Location = New System.Drawing.Point(381, 120)
         Me.txtPassword.Name = "txtPassword"
+        Me.txtPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtPassword.Size = New System.Drawing.Size(136, 20)
         Me.txtPassword.TabIndex = 98
         '

@@ -33,6 +33,7 @@ Public Class frmStatusSMS
             ' Starting a document path instead of an executable relies on the shell opening it
             ' with the program associated with PDF files.
             pPdf.Start()
+            pPdf.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try

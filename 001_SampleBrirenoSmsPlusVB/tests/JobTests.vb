@@ -6,6 +6,8 @@ Public Class JobTests
     <Fact>
     Sub Credit()
         Assert.Equal("1", Client("scarso", "scarso123").GetCreditSMS())
+        Dim noVapCode As New BrirenoSmsPlus() With {.UserName = "scarso", .Password = "scarso123", .AutomaticProxy = True, .EncryptSSL = True}
+        Assert.Equal("1", noVapCode.GetCreditSMS())
     End Sub
 
     <Fact>
@@ -21,7 +23,9 @@ Public Class JobTests
     Sub SendAnSmsToTwoRecipients()
         Dim sms = Client()
         Dim before = CInt(sms.GetCreditSMS())
+        sms.AddMessageToSend("3283333333", "Bozza", "InfoShop")
         Dim message = sms.AddMessageToSend(New String() {"328 1111111", "+39 328 2222222"}, "Saldi: 20% di sconto, è qui!", "InfoShop", Now)
+        Assert.True(sms.RemoveMessageToSend(0))
         Assert.True(sms.SendMessageToSend())
         Assert.Equal(BrirenoMsdnStatus.MSDN_SENT, Recipient(message, 0).status)
         Assert.Equal(BrirenoMsdnStatus.MSDN_SENT, Recipient(message, 1).status)
@@ -48,6 +52,8 @@ Public Class JobTests
         Assert.Equal("Grazie, la richiamiamo al più presto.", sms.GetAutoResponder("INFO"))
         Assert.True(sms.SetAutoResponder("PROMO", "Sconto del 10%: è di 5 € fino a domenica"))
         Assert.Equal("Sconto del 10%: è di 5 € fino a domenica", sms.GetAutoResponder("PROMO"))
+        Assert.True(sms.SetAutoResponder("PROMO", "È chiuso"))
+        Assert.Equal("È chiuso", sms.GetAutoResponder("PROMO"))
         Assert.True(sms.SetAutoResponder("PROMO", ""))
         Assert.Equal("", sms.GetAutoResponder("PROMO"))
     End Sub
@@ -80,6 +86,8 @@ Public Class JobTests
         Dim sms = Client()
         Assert.True(sms.AddSender("Negozio"))
         Assert.Equal(BrirenoTypeSender.AUTENTICATO, Senders(sms)("Negozio"))
+        Dim e = Assert.Throws(Of BrirenoException)(Sub() sms.AddSender("+39 340 5556667"))
+        Assert.Equal(BrirenoError.VOLASMSPLUS_ERROR_SENDER_AUTH, e.Codice)
     End Sub
 
     <Fact>

@@ -63,6 +63,18 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Sub AutomaticProxyTakesTheSystemProxy()
+        Dim systemProxy = System.Net.WebRequest.DefaultWebProxy
+        System.Net.WebRequest.DefaultWebProxy = New System.Net.WebProxy("http://127.0.0.1:9")
+        Try
+            Dim e = Assert.Throws(Of BrirenoException)(Sub() Client().GetCreditSMS())
+            Assert.Equal(BrirenoError.VOLASMSPLUS_ERROR_NETWORK, e.Codice)
+        Finally
+            System.Net.WebRequest.DefaultWebProxy = systemProxy
+        End Try
+    End Sub
+
+    <Fact>
     Sub AnEmptyInboxGivesNothingAndAnUnknownKeyError93()
         Dim sms = Client()
         Assert.Equal(0, sms.CheckIncomingMessages("PROMO"))
@@ -83,7 +95,8 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Sub AnInstancesDefaultCountryPrefixesNationalNumbers()
+    Sub NumbersKeepTheirCountryCodeAndNationalOnesTakeTheInstancesDefault()
+        Assert.Equal("+381641234567", Recipient(Client().AddMessageToSend("+381 64 1234567", "Ciao", "InfoShop")).gsm)
         Dim swiss = Client()
         swiss.DefaultCountry = "+41"
         Assert.Equal("+41791234567", Recipient(swiss.AddMessageToSend("791234567", "Ciao", "InfoShop")).gsm)

@@ -37,6 +37,7 @@ namespace Sample_BrirenoSmsPlus
             // 
             this.txtPassword.Location = new System.Drawing.Point(93, 152);
             this.txtPassword.Name = "txtPassword";
+            this.txtPassword.PasswordChar = '*';
             this.txtPassword.Size = new System.Drawing.Size(284, 20);
             this.txtPassword.TabIndex = 44;
             // 

@@ -88,6 +88,7 @@ using System;
                  program.StartInfo.FileName = exePath;
                  program.StartInfo.WindowStyle = ProcessWindowStyle.Maximized;
                  program.Start();
+                 program.Dispose();
              }
              catch (Exception net)
              {

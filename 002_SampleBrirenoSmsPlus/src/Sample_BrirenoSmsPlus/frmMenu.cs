@@ -61,8 +61,8 @@ namespace Sample_BrirenoSmsPlus
 		{
             // Each click builds a new modal window, so the send form starts empty every time and
             // the menu stays blocked until that window is closed.
-            frmSendSMS frmsendSms = new frmSendSMS();
-            frmsendSms.ShowDialog();
+            using (frmSendSMS frmsendSms = new frmSendSMS())
+                frmsendSms.ShowDialog();
 		}
 		/// <summary>
 		/// Gestisce il Link Brireno S.p.A
@@ -106,6 +106,7 @@ namespace Sample_BrirenoSmsPlus
                 cmd.StartInfo.FileName = fullName;
                 cmd.StartInfo.WindowStyle = ProcessWindowStyle.Maximized;
                 cmd.Start();
+                cmd.Dispose();
 
             }
             catch (Exception ex)
@@ -125,8 +126,8 @@ namespace Sample_BrirenoSmsPlus
 		{
             // Like the other menu buttons, the credit window is created fresh and shown modally
             // for each click.
-            frmCredit frmcredit = new frmCredit();
-            frmcredit.ShowDialog();
+            using (frmCredit frmcredit = new frmCredit())
+                frmcredit.ShowDialog();
 
 		}
 		/// <summary>
@@ -136,8 +137,8 @@ namespace Sample_BrirenoSmsPlus
 		/// <param name="e"></param>
 		private void cmdSender_Click(object sender, System.EventArgs e)
 		{
-            frmSender frmsender = new frmSender();
-            frmsender.ShowDialog();
+            using (frmSender frmsender = new frmSender())
+                frmsender.ShowDialog();
 		}
 		/// <summary>
 		/// Gestisce il command Status SMS
@@ -146,8 +147,8 @@ namespace Sample_BrirenoSmsPlus
 		/// <param name="e"></param>
 		private void CmdStatusSMS_Click(object sender, System.EventArgs e)
 		{
-            frmStatusSMS frmstatussms = new frmStatusSMS();
-            frmstatussms.ShowDialog();
+            using (frmStatusSMS frmstatussms = new frmStatusSMS())
+                frmstatussms.ShowDialog();
 		}
 		/// <summary>
 		/// Gestisce il command  Recive SMS
@@ -156,8 +157,8 @@ namespace Sample_BrirenoSmsPlus
 		/// <param name="e"></param>
 		private void CmdReciveSMS_Click(object sender, System.EventArgs e)
 		{
-            frmReciveSMS frmrecivesms = new frmReciveSMS();
-            frmrecivesms.ShowDialog();
+            using (frmReciveSMS frmrecivesms = new frmReciveSMS())
+                frmrecivesms.ShowDialog();
 		}
 		#endregion
 		#region Codido Generato

@@ -44,7 +44,9 @@ Friend Class BrirenoCheckGsm
         Try
 
             ' Inizializza le country
-            If (g_sPrefixCountries Is Nothing) Then InitGsmPrefix()
+            SyncLock GetType(BrirenoCheckGsm)
+                If (g_sPrefixCountries Is Nothing) Then InitGsmPrefix()
+            End SyncLock
 
             ' An empty input returns at once. A Nothing input fails on Length instead, and the
             ' Catch turns that into an empty string.
@@ -93,7 +95,7 @@ Friend Class BrirenoCheckGsm
             ElseIf CleanNumber(0) = "+"c Then       'Per Check-Numeric viene inviato il parametro con +39 e senza +, quindi i controlli
 
                 ' Cerca se il numero inizia con i prefissi delle country
-                For i As Integer = 0 To g_sPrefixCountries.Length
+                For i As Integer = 0 To g_sPrefixCountries.GetUpperBound(0)
 
                     ' Cerca se il numero inizia con il prefisso dello Stato
                     If CleanNumber.Substring(0, g_sPrefixCountries(i, 0).Length) = g_sPrefixCountries(i, 0) Then
@@ -203,9 +205,9 @@ Friend Class BrirenoCheckGsm
     '*******************************************************************************
     Private Shared Sub InitGsmPrefix()
 
-        ' Rows run from 0 to 243, 244 in all, with two columns. A new row needs the upper bound
+        ' Rows run from 0 to 244, 245 in all, with two columns. A new row needs the upper bound
         ' raised. Only column 0, the code, is read in this file.
-        ReDim g_sPrefixCountries(0 To 243, 0 To 1)
+        ReDim g_sPrefixCountries(0 To 244, 0 To 1)
         ' La prima colonna è il codice internazionale e la seconda è il nome dello Stato
 
         g_sPrefixCountries(0, 0) = "+1"
@@ -432,8 +434,8 @@ Friend Class BrirenoCheckGsm
         g_sPrefixCountries(109, 1) = "Ukraine"
         g_sPrefixCountries(110, 0) = "+381"
         g_sPrefixCountries(110, 1) = "Serbia"
-        g_sPrefixCountries(110, 0) = "+382"
-        g_sPrefixCountries(110, 1) = "Montenegro"
+        g_sPrefixCountries(244, 0) = "+382"
+        g_sPrefixCountries(244, 1) = "Montenegro"
         g_sPrefixCountries(111, 0) = "+385"
         g_sPrefixCountries(111, 1) = "Croatia"
         g_sPrefixCountries(112, 0) = "+386"

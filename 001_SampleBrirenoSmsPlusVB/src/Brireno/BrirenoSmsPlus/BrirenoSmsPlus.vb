@@ -28,7 +28,7 @@ Namespace Brireno.BrirenoSmsPlus
         Private _ProxyPort As String
         Private _ProxyUsername As String
         Private _ProxyPassword As String
-        Private _VapCode As String
+        Private _VapCode As String = ""
 
         Private _MessageListToSend As New ArrayList(MAX_DIM_ARRAY)
         Private _MessageListToNotify As New ArrayList(MAX_DIM_ARRAY)
@@ -338,6 +338,10 @@ Namespace Brireno.BrirenoSmsPlus
                 If index >= _MessageListToSend.Count Then Return False
 
                 _MessageListToSend.RemoveAt(index)
+                ' The cid of each message is its index, which the send reply is matched against.
+                For i As Integer = index To _MessageListToSend.Count - 1
+                    DirectCast(_MessageListToSend(i), BrirenoMessaggio).cid = i
+                Next
                 Return True
             Catch ex As Exception
                 Throw New BrirenoException("Errore generico Brireno SMS: " + ex.Message, BrirenoError.VOLASMSPLUS_ERROR_GENERIC)
@@ -421,7 +425,7 @@ Namespace Brireno.BrirenoSmsPlus
 
                 Next
 
-                TotalData.Substring(0, TotalData.Length - 2)
+                TotalData = TotalData.Substring(0, TotalData.Length - 2)
 
                 Dim sRisposta As String = BrirenoUtility.InvioDatiServer(TotalData, _EncryptSSL, _AutomaticProxy, _ProxyHost, _ProxyPort, _ProxyUsername, _ProxyPassword)
 
@@ -731,9 +735,9 @@ Namespace Brireno.BrirenoSmsPlus
 
                 sRisposta = BrirenoUtility.GestioneRisposta(sRisposta)
 
-                Dim index As Integer = sRisposta.IndexOf(" "c)
-                Dim returncode As String = sRisposta.Substring(0, index)
-                Dim body As String = sRisposta.Substring(index)
+                Dim parts As String() = sRisposta.Split(New Char() {" "c}, 2)
+                Dim returncode As String = parts(0)
+                Dim body As String = If(parts.Length > 1, parts(1), "")
                 If (Not BrirenoUtility.IsInt(returncode)) Then Return Nothing
                 If (Int32.Parse(returncode) = 0 OrElse body.Length = 0 OrElse body = "NULL") Then Return Nothing
 
@@ -882,7 +886,7 @@ Namespace Brireno.BrirenoSmsPlus
                 sGSM = "CMD=30&UID=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_UserName)) & _
                 "&PWD=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_Password)) & _
                 "&SERIAL=" & BrirenoConstant.SerialCode & _
-                "&SENDER=" & BrirenoUtility.UrlEncode(Sender)
+                "&SENDER=" & BrirenoUtility.UrlEncode(sender_tmp)
 
                 If _VapCode.Length > 0 Then sGSM &= "&VCODE=" & _VapCode
 

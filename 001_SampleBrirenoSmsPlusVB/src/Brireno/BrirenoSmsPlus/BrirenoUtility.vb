@@ -75,10 +75,10 @@ Namespace Brireno.BrirenoSmsPlus
 
                 Dim req As System.Net.HttpWebRequest = System.Net.WebRequest.Create(HttpCGI)
 
-                ' With Proxy set to Nothing the request connects directly and ignores any system
-                ' default proxy.
+                ' The automatic mode takes the system's default proxy, and connects directly where
+                ' none is set.
                 If (AutomaticProxy) Then
-                    req.Proxy = Nothing
+                    req.Proxy = System.Net.WebRequest.DefaultWebProxy
                 Else
                     uriProxy = New Uri(BrirenoConstant.HttpProtocol & ProxyHost & ":" & ProxyPort)
                     proxyToUse = New System.Net.WebProxy
@@ -330,9 +330,9 @@ Namespace Brireno.BrirenoSmsPlus
         ''' </summary>
         Friend Function GetUpEncodedString(ByVal strVal As String) As String
             ' * find the index of the first '%'
-            Dim idx As Integer = 0
+            Dim idx As Integer = -1
             Dim outstring As String = ""
-            While idx <> -1 AndAlso strVal <> ""
+            Do
                 ' * Set idx to the 1st character after the next % in strVal                    
                 idx = strVal.IndexOf("%", idx + 1)
 
@@ -343,7 +343,7 @@ Namespace Brireno.BrirenoSmsPlus
                     outstring = outstring & strVal.Substring(outstring.Length, idx - outstring.Length) & (strVal.Substring(idx, 3)).ToUpper()
 
                 End If
-            End While
+            Loop While idx <> -1 AndAlso strVal <> ""
             ' No escape found: the input is returned unchanged, including an empty string.
             If outstring = "" Then
                 outstring = strVal

@@ -38,25 +38,24 @@ using System;
  
          /// <summary>
          /// This uppercases the two characters after each "%" and copies everything else unchanged.
-         /// For example "a%2fb%3c" becomes "a%2Fb%3C". An input with no "%" after index 0 comes
-         /// back as it is.
+         /// For example "a%2fb%3c" becomes "a%2Fb%3C". An input with no "%" comes back as it is.
          /// </summary>
          internal static string GetUpEncodedString(string strVal)
          {
              //alcune versioni del .NET non utilizzano lettere maiuscole nelle sequenze di escape esadecimale
              //il web server di Brireno si aspetta lettere maiuscole
  
-             int i = 0;
+             int i = -1;
              string strR = "";
-             while (i != -1 && strVal != "")
+             do
              {
-                 // The search starts at i + 1, so a "%" at index 0 is never found.
+                 // The search starts at i + 1, right after the last "%" found, or at index 0.
                  i = strVal.IndexOf("%", i + 1);
                  // For i == Length - 2 the Substring(i, 3) call reads past the end and throws, so
                  // the input has to hold complete three-character escapes.
                  if (i != -1 && (i <= (strVal.Length - 2)))
                      strR = strR + strVal.Substring(strR.Length, i - strR.Length) + strVal.Substring(i, 3).ToUpper();
-             }
+             } while (i != -1 && strVal != "");
              // If no escape was rewritten, strR is still empty and the input is returned
              // unchanged. Otherwise the tail after the last escape is appended.
              if (strR == "")

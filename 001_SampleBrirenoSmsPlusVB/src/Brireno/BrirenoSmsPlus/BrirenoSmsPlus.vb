@@ -745,7 +745,7 @@ Namespace Brireno.BrirenoSmsPlus
                 Dim arrSMS As String()
                 Dim msg As BrirenoMessaggio
                 'tolliamo parte iniziale della stringa
-                sRisposta = sRisposta.Split(New Char() {" "c}, 2)(1)
+                sRisposta = body
                 arrSMS = sRisposta.Split(BrirenoConstant.SeparatorRecive1)
                 Dim arr As String()
                 For i As Integer = 0 To arrSMS.Length - 1

@@ -13,8 +13,8 @@ Partial Class FrmMenu
     Friend WithEvents CmdStatusSMS As System.Windows.Forms.Button
     Friend WithEvents CmdReciveSMS As System.Windows.Forms.Button
     Friend WithEvents CmdSendSMS As System.Windows.Forms.Button
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents CmdCredit As System.Windows.Forms.Button
+    Friend WithEvents CmdSender As System.Windows.Forms.Button
     Friend WithEvents CmdEsci As System.Windows.Forms.Button
 	'Richiesto da Progettazione Windows Form
 	Private components As System.ComponentModel.IContainer
@@ -28,8 +28,8 @@ Partial Class FrmMenu
         Me.CmdStatusSMS = New System.Windows.Forms.Button
         Me.CmdReciveSMS = New System.Windows.Forms.Button
         Me.CmdSendSMS = New System.Windows.Forms.Button
-        Me.Button1 = New System.Windows.Forms.Button
-        Me.Button2 = New System.Windows.Forms.Button
+        Me.CmdCredit = New System.Windows.Forms.Button
+        Me.CmdSender = New System.Windows.Forms.Button
         Me.CmdEsci = New System.Windows.Forms.Button
         Me.lnkLicenza = New System.Windows.Forms.LinkLabel
         Me.lnkBrireno = New System.Windows.Forms.LinkLabel
@@ -65,21 +65,21 @@ Partial Class FrmMenu
         Me.CmdSendSMS.TabIndex = 8
         Me.CmdSendSMS.Text = "&Invia SMS"
         '
-        'Button1
+        'CmdCredit
         '
-        Me.Button1.Location = New System.Drawing.Point(238, 161)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(112, 32)
-        Me.Button1.TabIndex = 14
-        Me.Button1.Text = "Informazioni && Help"
+        Me.CmdCredit.Location = New System.Drawing.Point(238, 161)
+        Me.CmdCredit.Name = "CmdCredit"
+        Me.CmdCredit.Size = New System.Drawing.Size(112, 32)
+        Me.CmdCredit.TabIndex = 14
+        Me.CmdCredit.Text = "Informazioni && Help"
         '
-        'Button2
+        'CmdSender
         '
-        Me.Button2.Location = New System.Drawing.Point(12, 199)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(112, 32)
-        Me.Button2.TabIndex = 16
-        Me.Button2.Text = "&Gestione Mittenti"
+        Me.CmdSender.Location = New System.Drawing.Point(12, 199)
+        Me.CmdSender.Name = "CmdSender"
+        Me.CmdSender.Size = New System.Drawing.Size(112, 32)
+        Me.CmdSender.TabIndex = 16
+        Me.CmdSender.Text = "&Gestione Mittenti"
         '
         'CmdEsci
         '
@@ -181,8 +181,8 @@ Partial Class FrmMenu
         Me.Controls.Add(Me.label2)
         Me.Controls.Add(Me.pictureBox1)
         Me.Controls.Add(Me.label1)
-        Me.Controls.Add(Me.Button2)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.CmdSender)
+        Me.Controls.Add(Me.CmdCredit)
         Me.Controls.Add(Me.CmdEsci)
         Me.Controls.Add(Me.CmdStatusSMS)
         Me.Controls.Add(Me.CmdReciveSMS)

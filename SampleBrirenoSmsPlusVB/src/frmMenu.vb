@@ -53,7 +53,7 @@ Public Class FrmMenu
         frmStatusSMS.ShowDialog()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub CmdSender_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSender.Click
         frmSender.ShowDialog()
     End Sub
 
@@ -61,7 +61,7 @@ Public Class FrmMenu
         frmReciveSMS.ShowDialog()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub CmdCredit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdCredit.Click
         frmCredit.ShowDialog()
     End Sub
 

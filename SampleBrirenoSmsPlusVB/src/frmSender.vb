@@ -1,6 +1,5 @@
 Imports Sample_BrirenoSmsPlus_VB.Brireno.BrirenoSmsPlus
 Imports Sample_BrirenoSmsPlus_VB.Brireno.BrirenoSmsPlus.BrirenoCheckGsm
-Imports Sample_BrirenoSmsPlus_VB.Brireno.BrirenoSmsPlus.BrirenoSolverDns
 
 Imports System.Security.Cryptography
 Imports System.Web

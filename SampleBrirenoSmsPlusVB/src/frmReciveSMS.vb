@@ -38,20 +38,20 @@ Public Class frmReciveSMS
             cmbKey.Items.Clear()
             ' Each handler builds its own client with the same five settings. A change to one
             ' setting has to be repeated in every handler.
-            Dim x As New BrirenoSmsPlus
-            x.UserName = txtUsername.Text
-            x.Password = txtPassword.Text
-            x.VapCode = ""
-            x.AutomaticProxy = True
-            x.EncryptSSL = True
+            Dim smsPlus As New BrirenoSmsPlus
+            smsPlus.UserName = txtUsername.Text
+            smsPlus.Password = txtPassword.Text
+            smsPlus.VapCode = ""
+            smsPlus.AutomaticProxy = True
+            smsPlus.EncryptSSL = True
 
-            Dim pp As BrirenoProfiloUtente = x.GetProfile()
-            If pp.ChiaviRicezione.Length = 0 Then
+            Dim profilo As BrirenoProfiloUtente = smsPlus.GetProfile()
+            If profilo.ChiaviRicezione.Length = 0 Then
                 MessageBox.Show("Non esistono chiavi di ricezioni attive", "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
-            For i As Integer = 0 To pp.ChiaviRicezione.Length - 1
-                cmbKey.Items.Add(pp.ChiaviRicezione(i))
+            For i As Integer = 0 To profilo.ChiaviRicezione.Length - 1
+                cmbKey.Items.Add(profilo.ChiaviRicezione(i))
             Next
             ' Safe because the empty case returned above, so at least one key is present.
             cmbKey.SelectedIndex = 0
@@ -72,14 +72,14 @@ Public Class frmReciveSMS
                 Exit Sub
             End If
 
-            Dim x As New BrirenoSmsPlus
-            x.UserName = txtUsername.Text
-            x.Password = txtPassword.Text
-            x.VapCode = ""
-            x.AutomaticProxy = True
-            x.EncryptSSL = True
+            Dim smsPlus As New BrirenoSmsPlus
+            smsPlus.UserName = txtUsername.Text
+            smsPlus.Password = txtPassword.Text
+            smsPlus.VapCode = ""
+            smsPlus.AutomaticProxy = True
+            smsPlus.EncryptSSL = True
             ' Overwrites whatever text the user had entered.
-            txtAutoresponder.Text = x.GetAutoResponder(cmbKey.Text)
+            txtAutoresponder.Text = smsPlus.GetAutoResponder(cmbKey.Text)
         Catch ex As BrirenoException
             MessageBox.Show("Errore libreria Brireno: " & ex.Codice & vbCrLf & vbCrLf & ex.Messaggio, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
@@ -94,14 +94,14 @@ Public Class frmReciveSMS
                 Exit Sub
             End If
 
-            Dim x As New BrirenoSmsPlus
-            x.UserName = txtUsername.Text
-            x.Password = txtPassword.Text
-            x.VapCode = ""
-            x.AutomaticProxy = True
-            x.EncryptSSL = True
+            Dim smsPlus As New BrirenoSmsPlus
+            smsPlus.UserName = txtUsername.Text
+            smsPlus.Password = txtPassword.Text
+            smsPlus.VapCode = ""
+            smsPlus.AutomaticProxy = True
+            smsPlus.EncryptSSL = True
             ' A False return is reported as an error. Exceptions go to the handlers below instead.
-            If x.SetAutoResponder(cmbKey.Text, txtAutoresponder.Text) Then
+            If smsPlus.SetAutoResponder(cmbKey.Text, txtAutoresponder.Text) Then
                 MessageBox.Show("Testo autoresponder attivato correttamente", "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 MessageBox.Show("Errore durante l'impostazione del testo autoresponder", "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -120,13 +120,13 @@ Public Class frmReciveSMS
                 Exit Sub
             End If
 
-            Dim x As New BrirenoSmsPlus
-            x.UserName = txtUsername.Text
-            x.Password = txtPassword.Text
-            x.VapCode = ""
-            x.AutomaticProxy = True
-            x.EncryptSSL = True
-            Dim nMsg As Integer = x.CheckIncomingMessages(cmbKey.Text)
+            Dim smsPlus As New BrirenoSmsPlus
+            smsPlus.UserName = txtUsername.Text
+            smsPlus.Password = txtPassword.Text
+            smsPlus.VapCode = ""
+            smsPlus.AutomaticProxy = True
+            smsPlus.EncryptSSL = True
+            Dim nMsg As Integer = smsPlus.CheckIncomingMessages(cmbKey.Text)
             ' A negative count means the check failed. Zero means none waiting, and positive is
             ' the number waiting.
             If nMsg > -1 Then
@@ -153,14 +153,14 @@ Public Class frmReciveSMS
                 Exit Sub
             End If
 
-            Dim x As New BrirenoSmsPlus
-            x.UserName = txtUsername.Text
-            x.Password = txtPassword.Text
-            x.VapCode = ""
-            x.AutomaticProxy = True
-            x.EncryptSSL = True
+            Dim smsPlus As New BrirenoSmsPlus
+            smsPlus.UserName = txtUsername.Text
+            smsPlus.Password = txtPassword.Text
+            smsPlus.VapCode = ""
+            smsPlus.AutomaticProxy = True
+            smsPlus.EncryptSSL = True
 
-            Dim arrMsg As ArrayList = x.GetIncomingMessages(cmbKey.Text)
+            Dim arrMsg As ArrayList = smsPlus.GetIncomingMessages(cmbKey.Text)
             ' Nothing is treated as "no new messages". An empty list goes on: it clears the grid
             ' and still sends the read confirmation.
             If arrMsg Is Nothing Then
@@ -185,7 +185,7 @@ Public Class frmReciveSMS
             Next
 
             ' Confermiamo di averli letti
-            If x.DelIncomingMessages(cmbKey.Text) Then
+            If smsPlus.DelIncomingMessages(cmbKey.Text) Then
                 MessageBox.Show("Nuovi messaggi SMS letti correttamente", "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 MessageBox.Show("Errore durante la lettura dei nuovi messaggi SMS", "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)

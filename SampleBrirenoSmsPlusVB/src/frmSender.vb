@@ -99,11 +99,10 @@ Public Partial Class frmSender
             vSms.EncryptSSL = True
 
             Dim NumeroNormalizzato As String
-            NumeroNormalizzato = txtAggiungi.Text
 
             ' An empty result sends the input down the text-sender path. Any other result treats
             ' it as a phone number.
-            NumeroNormalizzato = BrirenoCheckGsm.CheckGSMNumber(NumeroNormalizzato, BrirenoCheckGsm.FormatGsm.PLUS_COUNTRY_MSDN)
+            NumeroNormalizzato = BrirenoCheckGsm.CheckGSMNumber(txtAggiungi.Text, BrirenoCheckGsm.FormatGsm.PLUS_COUNTRY_MSDN)
 
             If NumeroNormalizzato.Length = 0 Then
                 If vSms.AddSender(txtAggiungi.Text) = True Then

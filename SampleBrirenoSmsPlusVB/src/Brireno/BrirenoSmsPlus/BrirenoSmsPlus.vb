@@ -312,8 +312,7 @@ Namespace Brireno.BrirenoSmsPlus
                 msg = New BrirenoMessaggio
                 For g As Integer = 0 To Gsm.Length - 1
                     Dim msdn As New BrirenoMsdn
-                    msdn.gsm = Gsm(g)
-                    msdn.gsm = BrirenoCheckGsm.CheckGSMNumber(msdn.gsm, BrirenoCheckGsm.FormatGsm.PLUS_COUNTRY_MSDN, _DefaultCountry)
+                    msdn.gsm = BrirenoCheckGsm.CheckGSMNumber(Gsm(g), BrirenoCheckGsm.FormatGsm.PLUS_COUNTRY_MSDN, _DefaultCountry)
                     If msdn.gsm.Length = 0 Then
                         msdn.status = BrirenoMsdnStatus.MSDN_ERRPHONEGSM
                     Else
@@ -417,7 +416,6 @@ Namespace Brireno.BrirenoSmsPlus
                     End If
                     TotalData = TotalData & BrirenoConstant.SeparatorBlock
 
-                    Dim enc As New System.Text.UTF8Encoding()
                     TotalData = TotalData & BrirenoUtility.UrlEncode(item.testo) & BrirenoConstant.SeparatorBlock
                     TotalData = TotalData & BrirenoUtility.UrlEncode(item.dataora)
 
@@ -460,13 +458,13 @@ Namespace Brireno.BrirenoSmsPlus
             Dim objMessage As BrirenoMessaggio = _MessageListToSend.Item(iCID)
             objMessage.orderid = sOrderId.Split(BrirenoConstant.SeparatorRespost3)
 
-            Dim vol As BrirenoMsdn
-            For Each vol In objMessage.listaDestinatari
-                If vol.status <> BrirenoMsdnStatus.MSDN_INLIST Then Continue For
-                If PhoneGsmKO.IndexOf(vol.gsm) = -1 Then
-                    vol.status = BrirenoMsdnStatus.MSDN_SENT
+            Dim msdn As BrirenoMsdn
+            For Each msdn In objMessage.listaDestinatari
+                If msdn.status <> BrirenoMsdnStatus.MSDN_INLIST Then Continue For
+                If PhoneGsmKO.IndexOf(msdn.gsm) = -1 Then
+                    msdn.status = BrirenoMsdnStatus.MSDN_SENT
                 Else
-                    vol.status = BrirenoMsdnStatus.MSDN_ERRGATEWAY
+                    msdn.status = BrirenoMsdnStatus.MSDN_ERRGATEWAY
                 End If
             Next
         End Sub
@@ -513,9 +511,7 @@ Namespace Brireno.BrirenoSmsPlus
                     Return Nothing
                 End If
 
-                Dim s_ordId As String = OrderId
-                msdn.gsm = Gsm
-                msdn.gsm = BrirenoCheckGsm.CheckGSMNumber(msdn.gsm, BrirenoCheckGsm.FormatGsm.PLUS_COUNTRY_MSDN, _DefaultCountry)
+                msdn.gsm = BrirenoCheckGsm.CheckGSMNumber(Gsm, BrirenoCheckGsm.FormatGsm.PLUS_COUNTRY_MSDN, _DefaultCountry)
                 msdn.status = BrirenoMsdnStatus.MSDN_INLIST
 
                 If _MessageListToNotify.Count >= MAX_DIM_ARRAY Then
@@ -525,7 +521,7 @@ Namespace Brireno.BrirenoSmsPlus
                 Dim msg As BrirenoMessaggio
                 msg = New BrirenoMessaggio
                 msg.listaDestinatari.Add(msdn)
-                msg.orderid = New String() {s_ordId}
+                msg.orderid = New String() {OrderId}
                 _MessageListToNotify.Add(msg)
                 Return msg
             Catch ex As Exception
@@ -744,9 +740,7 @@ Namespace Brireno.BrirenoSmsPlus
                 Dim listSMS As New ArrayList
                 Dim arrSMS As String()
                 Dim msg As BrirenoMessaggio
-                'tolliamo parte iniziale della stringa
-                sRisposta = body
-                arrSMS = sRisposta.Split(BrirenoConstant.SeparatorRecive1)
+                arrSMS = body.Split(BrirenoConstant.SeparatorRecive1)
                 Dim arr As String()
                 For i As Integer = 0 To arrSMS.Length - 1
                     arr = arrSMS(i).Split(BrirenoConstant.SeparatorRecive2)
@@ -871,26 +865,25 @@ Namespace Brireno.BrirenoSmsPlus
 
             Dim sRisposta As String
             Dim sender_tmp As String
-            Dim sGSM As String
+            Dim SendData As String
 
             Try
                 If (Sender.Length < 1) Then Return False
 
-                sender_tmp = Sender
-                sender_tmp = BrirenoCheckGsm.CheckGSMNumber(sender_tmp, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN, _DefaultCountry)
+                sender_tmp = BrirenoCheckGsm.CheckGSMNumber(Sender, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN, _DefaultCountry)
 
                 If sender_tmp.Length = 0 Then sender_tmp = Sender
 
                 _ListSender.Clear()
 
-                sGSM = "CMD=30&UID=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_UserName)) & _
+                SendData = "CMD=30&UID=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_UserName)) & _
                 "&PWD=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_Password)) & _
                 "&SERIAL=" & BrirenoConstant.SerialCode & _
                 "&SENDER=" & BrirenoUtility.UrlEncode(sender_tmp)
 
-                If _VapCode.Length > 0 Then sGSM &= "&VCODE=" & _VapCode
+                If _VapCode.Length > 0 Then SendData &= "&VCODE=" & _VapCode
 
-                sRisposta = BrirenoUtility.InvioDatiServer(sGSM, _EncryptSSL, _AutomaticProxy, _ProxyHost, _ProxyPort, _ProxyUsername, _ProxyPassword)
+                sRisposta = BrirenoUtility.InvioDatiServer(SendData, _EncryptSSL, _AutomaticProxy, _ProxyHost, _ProxyPort, _ProxyUsername, _ProxyPassword)
 
                 sRisposta = BrirenoUtility.GestioneRisposta(sRisposta)
                 Return True
@@ -904,26 +897,25 @@ Namespace Brireno.BrirenoSmsPlus
         Function AddSenderGsm(ByVal Sender As String) As Integer
             Dim sRisposta As String
             Dim s_sender As String
-            Dim sGSM As String
+            Dim SendData As String
 
             Try
                 If (Sender.Length < 1) Then Return -1
 
-                s_sender = Sender
-                s_sender = BrirenoCheckGsm.CheckGSMNumber(s_sender, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN, _DefaultCountry)
+                s_sender = BrirenoCheckGsm.CheckGSMNumber(Sender, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN, _DefaultCountry)
 
                 If s_sender.Length = 0 Then Return -1
 
                 _ListSender.Clear()
 
-                sGSM = "CMD=34&UID=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_UserName)) & _
+                SendData = "CMD=34&UID=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_UserName)) & _
                 "&PWD=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_Password)) & _
                 "&SERIAL=" & BrirenoConstant.SerialCode & _
                 "&SENDER=" & BrirenoUtility.UrlEncode(s_sender)
 
-                If _VapCode.Length > 0 Then sGSM &= "&VCODE=" & _VapCode
+                If _VapCode.Length > 0 Then SendData &= "&VCODE=" & _VapCode
 
-                sRisposta = BrirenoUtility.InvioDatiServer(sGSM, _EncryptSSL, _AutomaticProxy, _ProxyHost, _ProxyPort, _ProxyUsername, _ProxyPassword)
+                sRisposta = BrirenoUtility.InvioDatiServer(SendData, _EncryptSSL, _AutomaticProxy, _ProxyHost, _ProxyPort, _ProxyUsername, _ProxyPassword)
 
                 If sRisposta = "42" Then
                     Return 0
@@ -941,10 +933,9 @@ Namespace Brireno.BrirenoSmsPlus
         Function AuthenticateSender(ByVal Sender As String, ByVal Pincode As String) As Boolean
             Dim sRisposta As String
             Dim s_sender As String
-            Dim sGSM As String
+            Dim SendData As String
             Try
-                s_sender = Sender
-                s_sender = BrirenoCheckGsm.CheckGSMNumber(s_sender, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN, _DefaultCountry)
+                s_sender = BrirenoCheckGsm.CheckGSMNumber(Sender, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN, _DefaultCountry)
 
                 If s_sender.Length = 0 Then Return False
 
@@ -952,15 +943,15 @@ Namespace Brireno.BrirenoSmsPlus
 
                 _ListSender.Clear()
 
-                sGSM = "CMD=33&UID=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_UserName)) & _
+                SendData = "CMD=33&UID=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_UserName)) & _
                 "&PWD=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_Password)) & _
                 "&SERIAL=" & BrirenoConstant.SerialCode & _
                 "&SENDER=" & BrirenoUtility.UrlEncode(s_sender) & _
                 "&PINCODE=" & BrirenoUtility.UrlEncode(Pincode)
 
-                If _VapCode.Length > 0 Then sGSM &= "&VCODE=" & _VapCode
+                If _VapCode.Length > 0 Then SendData &= "&VCODE=" & _VapCode
 
-                sRisposta = BrirenoUtility.InvioDatiServer(sGSM, _EncryptSSL, _AutomaticProxy, _ProxyHost, _ProxyPort, _ProxyUsername, _ProxyPassword)
+                sRisposta = BrirenoUtility.InvioDatiServer(SendData, _EncryptSSL, _AutomaticProxy, _ProxyHost, _ProxyPort, _ProxyUsername, _ProxyPassword)
 
                 sRisposta = BrirenoUtility.GestioneRisposta(sRisposta)
                 Return True
@@ -974,23 +965,22 @@ Namespace Brireno.BrirenoSmsPlus
         Function RemoveSender(ByVal Sender As String) As Boolean
             Dim sRisposta As String
             Dim s_sender As String
-            Dim sGSM As String
+            Dim SendData As String
             Try
-                s_sender = Sender
-                s_sender = BrirenoCheckGsm.CheckGSMNumber(s_sender, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN, _DefaultCountry)
+                s_sender = BrirenoCheckGsm.CheckGSMNumber(Sender, BrirenoCheckGsm.FormatGsm.EXISTCOUNTRY_MSDN, _DefaultCountry)
 
                 If s_sender.Length = 0 Then s_sender = Sender
 
                 _ListSender.Clear()
 
-                sGSM = "CMD=31&UID=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_UserName)) & _
+                SendData = "CMD=31&UID=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_UserName)) & _
                 "&PWD=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_Password)) & _
                 "&SERIAL=" & BrirenoConstant.SerialCode & _
                 "&SENDER=" & BrirenoUtility.UrlEncode(s_sender)
 
-                If _VapCode.Length > 0 Then sGSM &= "&VCODE=" & _VapCode
+                If _VapCode.Length > 0 Then SendData &= "&VCODE=" & _VapCode
 
-                sRisposta = BrirenoUtility.InvioDatiServer(sGSM, _EncryptSSL, _AutomaticProxy, _ProxyHost, _ProxyPort, _ProxyUsername, _ProxyPassword)
+                sRisposta = BrirenoUtility.InvioDatiServer(SendData, _EncryptSSL, _AutomaticProxy, _ProxyHost, _ProxyPort, _ProxyUsername, _ProxyPassword)
 
                 sRisposta = BrirenoUtility.GestioneRisposta(sRisposta)
                 Return True
@@ -1003,18 +993,18 @@ Namespace Brireno.BrirenoSmsPlus
 
         Function GetListSender() As Boolean
             Dim sRisposta As String
-            Dim sGSM As String
+            Dim SendData As String
 
             Try
                 _ListSender.Clear()
 
-                sGSM = "CMD=32&UID=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_UserName)) & _
+                SendData = "CMD=32&UID=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_UserName)) & _
                "&PWD=" & BrirenoUtility.UrlEncode(BrirenoUtility.MD5Encode(_Password)) & _
                "&SERIAL=" & BrirenoConstant.SerialCode
 
-                If _VapCode.Length > 0 Then sGSM &= "&VCODE=" & _VapCode
+                If _VapCode.Length > 0 Then SendData &= "&VCODE=" & _VapCode
 
-                sRisposta = BrirenoUtility.InvioDatiServer(sGSM, _EncryptSSL, _AutomaticProxy, _ProxyHost, _ProxyPort, _ProxyUsername, _ProxyPassword)
+                sRisposta = BrirenoUtility.InvioDatiServer(SendData, _EncryptSSL, _AutomaticProxy, _ProxyHost, _ProxyPort, _ProxyUsername, _ProxyPassword)
 
                 sRisposta = BrirenoUtility.GestioneRisposta(sRisposta)
 

@@ -167,7 +167,7 @@ using System;
                  // An empty body is reported as code 10, the same as a network failure.
                  if (Buffer.Length == 0)
                  {
-                     return "10" + " Messaggio vuoto";
+                     return (int)BrirenoError.VOLASMSPLUS_ERROR_NETWORK + " Messaggio vuoto";
                  }
                  //se non ci sono stati errori, chiudiamo le connessioni
                  HttpWebResp.Close();
@@ -181,15 +181,15 @@ using System;
              {
                  // Every failure comes back as a string beginning with a two-digit code, which
                  // GestioneRisposta reads from its first two characters.
-                 return "10" + " " + webEx.Message;
+                 return (int)BrirenoError.VOLASMSPLUS_ERROR_NETWORK + " " + webEx.Message;
              }
              catch (UriFormatException uriEx)
              {
-                 return "13" + " " + uriEx.Message;
+                 return (int)BrirenoError.VOLASMSPLUS_ERROR_PROXY + " " + uriEx.Message;
              }
              catch (Exception Ex)
              {
-                 return "10" + " " + Ex.Message;
+                 return (int)BrirenoError.VOLASMSPLUS_ERROR_NETWORK + " " + Ex.Message;
              }
              finally
              {

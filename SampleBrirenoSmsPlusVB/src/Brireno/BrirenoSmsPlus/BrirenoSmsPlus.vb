@@ -917,7 +917,7 @@ Namespace Brireno.BrirenoSmsPlus
 
                 sRisposta = BrirenoUtility.InvioDatiServer(SendData, _EncryptSSL, _AutomaticProxy, _ProxyHost, _ProxyPort, _ProxyUsername, _ProxyPassword)
 
-                If sRisposta = "42" Then
+                If sRisposta = CStr(BrirenoError.VOLASMSPLUS_ERROR_SENDER_PINCODE) Then
                     Return 0
                 Else
                     sRisposta = BrirenoUtility.GestioneRisposta(sRisposta)

@@ -125,7 +125,7 @@ Namespace Brireno.BrirenoSmsPlus
                 ' network error.
                 If risString.Length = 0 Then
                     ' Se la risposta era vuota imposto codice errore vuoto
-                    Return 10 & " Messaggio vuoto"
+                    Return BrirenoError.VOLASMSPLUS_ERROR_NETWORK & " Messaggio vuoto"
                 Else
                     ' Se la risposta non era vuota decodifico i caratteri di contorno "OK:Risposa"
                     risposta.Close()
@@ -139,12 +139,11 @@ Namespace Brireno.BrirenoSmsPlus
                 End If
 
             Catch ex As System.Net.WebException
-                ' The codes 10 and 13 match VOLASMSPLUS_ERROR_NETWORK and VOLASMSPLUS_ERROR_PROXY.
-                Return 10 & " " & ex.Message
+                Return BrirenoError.VOLASMSPLUS_ERROR_NETWORK & " " & ex.Message
             Catch ex As UriFormatException
-                Return 13 & " " & ex.Message
+                Return BrirenoError.VOLASMSPLUS_ERROR_PROXY & " " & ex.Message
             Catch ex As Exception
-                Return 10 & " " & ex.Message
+                Return BrirenoError.VOLASMSPLUS_ERROR_NETWORK & " " & ex.Message
             Finally
                 If Not risposta Is Nothing Then
                     risposta.Close()

@@ -34,23 +34,23 @@ using System;
                  //Set connection as SSL or not
                  sms.EncryptSSL = true;
                  //Invio della richiesta per il credito residuo
-                 string Buffer = sms.GetCreditSMS();
+                 string creditSMS = sms.GetCreditSMS();
                  //Visualizzazione del credito residuo
-                 MessageBox.Show("Il credito residuo è: " + Buffer, "Sample BrirenoSmsPlus",
+                 MessageBox.Show("Il credito residuo è: " + creditSMS, "Sample BrirenoSmsPlus",
                      MessageBoxButtons.OK, MessageBoxIcon.Information);
  
              }
-             catch (BrirenoException vNetExc)
+             catch (BrirenoException ex)
              {
                  // Library errors show both the numeric code and the message. Any other exception
                  // shows only its own message.
-                 MessageBox.Show("Errore libreria Brireno: " + vNetExc.Codice +
-                      "\r\n\r\n" + vNetExc.Messaggio, "Sample BrirenoSmsPlus", MessageBoxButtons.OK,
+                 MessageBox.Show("Errore libreria Brireno: " + ex.Codice +
+                      "\r\n\r\n" + ex.Messaggio, "Sample BrirenoSmsPlus", MessageBoxButtons.OK,
                      MessageBoxIcon.Information);
              }
-             catch (Exception net)
+             catch (Exception ex)
              {
-                 MessageBox.Show(net.Message, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information);
+                 MessageBox.Show(ex.Message, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information);
              }
          }
  
@@ -79,20 +79,20 @@ using System;
              {
                  // The path climbs two folders above the startup directory, so the licence file is
                  // found only when the program runs from its build output folder.
-                 String exePath = Application.StartupPath +
+                 String fullName = Application.StartupPath +
                      "\\..\\..\\Licenza\\gplv3-it-final.pdf";
                  Process program = new Process();
                  program.EnableRaisingEvents = false;
                  // Starting a .pdf path opens it in the associated viewer through the shell. A
                  // missing file or a missing viewer throws and is shown in the message box below.
-                 program.StartInfo.FileName = exePath;
+                 program.StartInfo.FileName = fullName;
                  program.StartInfo.WindowStyle = ProcessWindowStyle.Maximized;
                  program.Start();
                  program.Dispose();
              }
-             catch (Exception net)
+             catch (Exception ex)
              {
-                 MessageBox.Show(net.Message, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information);
+                 MessageBox.Show(ex.Message, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information);
              }
          }
  
@@ -115,21 +115,21 @@ using System;
                  //Set connection as SSL or not
                  sms.EncryptSSL = true;
                  //Invio della richiesta del profilo esteso utente
-                 BrirenoProfiloUtente Buffer = sms.GetProfile();
+                 BrirenoProfiloUtente profileUser = sms.GetProfile();
                  //Il risultato riporta a video soltanto una informazione parziale
-                 MessageBox.Show("Il profilo utente è : " + Buffer.profilo, "Sample BrirenoSmsPlus",
+                 MessageBox.Show("Il profilo utente è : " + profileUser.profilo, "Sample BrirenoSmsPlus",
                      MessageBoxButtons.OK, MessageBoxIcon.Information);
  
              }
-             catch (BrirenoException vNetExc)
+             catch (BrirenoException ex)
              {
-                 MessageBox.Show("Errore libreria Brireno: " + vNetExc.Codice +
-                      "\r\n\r\n" + vNetExc.Messaggio, "Sample BrirenoSmsPlus", MessageBoxButtons.OK,
+                 MessageBox.Show("Errore libreria Brireno: " + ex.Codice +
+                      "\r\n\r\n" + ex.Messaggio, "Sample BrirenoSmsPlus", MessageBoxButtons.OK,
                      MessageBoxIcon.Information);
              }
-             catch (Exception net)
+             catch (Exception ex)
              {
-                 MessageBox.Show(net.Message, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information);
+                 MessageBox.Show(ex.Message, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information);
              }
          }
  

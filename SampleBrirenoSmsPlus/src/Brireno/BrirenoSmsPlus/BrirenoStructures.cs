@@ -168,7 +168,7 @@ namespace Brireno.BrirenoSmsPlus
 		private string _dataora;
 		private int _cid;
 		private string _key;
-		private string[] _orderdId;
+		private string[] _orderId;
 		#endregion
 		#region Constructor
 		public BrirenoMessaggio()
@@ -230,8 +230,8 @@ namespace Brireno.BrirenoSmsPlus
 
 		public string[] orderid
 		{
-			get { return _orderdId; }
-			set { _orderdId = value; }
+			get { return _orderId; }
+			set { _orderId = value; }
 		}
 		#endregion
 	}

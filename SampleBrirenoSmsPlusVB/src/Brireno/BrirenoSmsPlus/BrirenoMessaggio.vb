@@ -12,7 +12,7 @@ Namespace Brireno.BrirenoSmsPlus
         Private _dataora As String
         Private _cid As Integer
         Private _key As String
-        Private _orderdId() As String
+        Private _orderId() As String
 
         Public Sub New()
             _listaDestinatari = New ArrayList
@@ -95,10 +95,10 @@ Namespace Brireno.BrirenoSmsPlus
         '''</summary>
         Public Property orderid() As String()
             Get
-                Return _orderdId
+                Return _orderId
             End Get
             Set(ByVal Value() As String)
-                _orderdId = Value
+                _orderId = Value
             End Set
         End Property
 

@@ -1,6 +1,6 @@
 Namespace Brireno.BrirenoSmsPlus
 
-#Region "Module BrirenoFunction"
+#Region "Module BrirenoUtility"
     ''' <summary>
     ''' Helpers shared by the client: hashing, form encoding, posting to the gateway, and turning
     ''' its reply codes into text or an BrirenoException.

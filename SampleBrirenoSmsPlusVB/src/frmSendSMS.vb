@@ -132,7 +132,7 @@ Public Class frmSendSMS
 
         Catch exception As BrirenoException
             'mostra messaggio esito login
-            Dim _text = "Errore libreria Brireno: " & CInt(exception.Codice) & ControlChars.CrLf & ControlChars.CrLf & exception.Messaggio
+            Dim _text = "Errore libreria Brireno: " & exception.Codice & ControlChars.CrLf & ControlChars.CrLf & exception.Messaggio
             MessageBox.Show(_text, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             ' BrirenoException is caught first above, so only other exceptions reach this handler.
@@ -175,7 +175,7 @@ Public Class frmSendSMS
 
         Catch exception As BrirenoException
             'mostra messaggio esito login
-            Dim _text = "Errore libreria Brireno: " & CInt(exception.Codice) & ControlChars.CrLf & ControlChars.CrLf & exception.Messaggio
+            Dim _text = "Errore libreria Brireno: " & exception.Codice & ControlChars.CrLf & ControlChars.CrLf & exception.Messaggio
             MessageBox.Show(_text, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Sample BrirenoSmsPlus", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)

@@ -175,13 +175,13 @@ Public Class frmReciveSMS
             ' throws, the confirmation call is skipped and the messages stay on the server for the
             ' next fetch.
             For Each msg As BrirenoMessaggio In arrMsg
-                Dim v As ListViewItem = lstReciveSms.Items.Add(msg.mittente)
-                v.SubItems.Add(msg.testo)
-                v.SubItems.Add(msg.dataora)
+                Dim row As ListViewItem = lstReciveSms.Items.Add(msg.mittente)
+                row.SubItems.Add(msg.testo)
+                row.SubItems.Add(msg.dataora)
                 ' The receive time is this machine's clock when the row is added, not a time from
                 ' the server. Fetching again gives a different value.
-                v.SubItems.Add(Date.Now.ToString())
-                v.SubItems.Add(msg.key)
+                row.SubItems.Add(Date.Now.ToString())
+                row.SubItems.Add(msg.key)
             Next
 
             ' Confermiamo di averli letti

@@ -187,7 +187,7 @@ Public Partial Class frmSender
     ''' decides whether PIN entry is enabled.
     ''' </summary>
     Private Sub AggiornaListaMittenti()
-        Dim utente As BrirenoSender
+        Dim senderBrireno As BrirenoSender
         Dim enumeratore As IEnumerator
         Dim i As Integer
         Try
@@ -217,19 +217,19 @@ Public Partial Class frmSender
             ' The loop is bounded by Count, so the result of MoveNext is not checked.
             For i = 1 To vSms.ListSender.Count
                 enumeratore.MoveNext()
-                utente = CType(enumeratore.Current, BrirenoSender)
+                senderBrireno = CType(enumeratore.Current, BrirenoSender)
 
-                cmbMittente.Items.Add(utente.mittente)
+                cmbMittente.Items.Add(senderBrireno.mittente)
 
                 ' The default sender is listed but never becomes the combo's text. After the loop
                 ' the combo shows the last non-default sender.
-                If utente.type = BrirenoTypeSender.PREDEFINITO Then
-                    txtPredefinito.Text = utente.mittente
+                If senderBrireno.type = BrirenoTypeSender.PREDEFINITO Then
+                    txtPredefinito.Text = senderBrireno.mittente
                 Else
-                    cmbMittente.Text = utente.mittente
+                    cmbMittente.Text = senderBrireno.mittente
                 End If
-                If utente.type = BrirenoTypeSender.DA_AUTENTICARE Then
-                    txtAutenticare.Text = utente.mittente
+                If senderBrireno.type = BrirenoTypeSender.DA_AUTENTICARE Then
+                    txtAutenticare.Text = senderBrireno.mittente
                 End If
             Next
 

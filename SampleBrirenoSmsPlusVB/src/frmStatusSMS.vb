@@ -138,14 +138,14 @@ Public Class frmStatusSMS
                 While (en_MsdnMsgs.MoveNext())
                     ' Each recipient gets its own row, and every row starts with the first order
                     ' code of its message.
-                    Dim brirenoList As ListViewItem = lstStatus.Items.Add(aMessage.orderid(0))
+                    Dim row As ListViewItem = lstStatus.Items.Add(aMessage.orderid(0))
                     Dim aMsdn As Brireno.BrirenoSmsPlus.BrirenoMsdn = CType(en_MsdnMsgs.Current, Brireno.BrirenoSmsPlus.BrirenoMsdn)
                     ' Sub-items must be added in the same order as the columns: recipient, date
                     ' and time, status, reason code.
-                    brirenoList.SubItems.Add(aMsdn.gsm)
-                    brirenoList.SubItems.Add(aMsdn.datatimestatus)
-                    brirenoList.SubItems.Add(aMsdn.status.ToString())
-                    brirenoList.SubItems.Add(aMsdn.reasoncode.ToString())
+                    row.SubItems.Add(aMsdn.gsm)
+                    row.SubItems.Add(aMsdn.datatimestatus)
+                    row.SubItems.Add(aMsdn.status.ToString())
+                    row.SubItems.Add(aMsdn.reasoncode.ToString())
 
                 End While
             End While
